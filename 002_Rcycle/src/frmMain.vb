@@ -163,14 +163,14 @@ Public Class frmMain
             ' valve inlet. Cooling = suction minus valve outlet.
             Dim u12 As Double = hPo1 - hPin
             Dim u12sh = hPo4 - hPo5
-            ' The volumetric figures multiply by the suction density dPin, giving kJ per m3 of gas
-            ' entering the compressor.
-            Dim u12i = u12 * dPin
-            Dim u12shi = u12sh * dPin
+            ' The volumetric figures multiply by the suction mass density dPin × MolW (dPin is
+            ' molar), giving kJ per m3 of gas entering the compressor.
+            Dim u12i = u12 * dPin * MolW
+            Dim u12shi = u12sh * dPin * MolW
             Dim ucVi = hPo1 - hPo4
-            Dim ucV = ucVi * dPin
+            Dim ucV = ucVi * dPin * MolW
             Dim uevi = hPin - hPo5
-            Dim uev = uevi * dPin
+            Dim uev = uevi * dPin * MolW
             ' Both COPs divide by the net work (compression minus recovered). Example: hPin=400,
             ' hPo1=440, hPo4=hPo5=250 give u12=40, u12sh=0, heating 190 and cooling 150, so COP
             ' heating=4.75 and COP cooling=3.75. If net work is zero, Double division gives

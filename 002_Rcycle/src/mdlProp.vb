@@ -700,6 +700,167 @@ Module mdlProp
 	End Sub
 	
 	''' <summary>
+	''' Refrigeration cycle for the 計算 button. Inputs are in display units (K = value + cTunit,
+	''' kPa = value × cPunit); outputs are in K, kPa, kJ/kg, kJ/kgK and molar density. Points: in
+	''' compressor inlet, 1 compressor outlet, 2 and 3 high-side dew and bubble points (-999 above
+	''' PcM), 4 and 5 expansion-valve inlet and outlet, 6 low-side dew point. sError stays "OK" on
+	''' success and holds a message otherwise.
+	''' </summary>
+	Sub CycPF(ByRef i1 As Integer, ByRef i2 As Integer, ByRef i3 As Integer, ByRef i4 As Integer, ByRef x As Integer, ByRef Tcd As Double, ByRef Tev As Double, ByRef msc As Double, ByRef msh As Double, ByRef PH As Double, ByRef PL As Double, _
+	                 ByRef TPo1 As Double, ByRef TPo2 As Double, ByRef TPo3 As Double, ByRef TPo4 As Double, ByRef TPo5 As Double, ByRef TPo6 As Double, ByRef TPin As Double, _
+	                 ByRef hPo1 As Double, ByRef hPo2 As Double, ByRef hPo3 As Double, ByRef hPo4 As Double, ByRef hPo5 As Double, ByRef hPo6 As Double, ByRef hPin As Double, _
+	                 ByRef sPo1 As Double, ByRef sPo2 As Double, ByRef sPo3 As Double, ByRef sPo4 As Double, ByRef sPo5 As Double, ByRef sPo6 As Double, ByRef sPin As Double, _
+	                 ByRef dPo1 As Double, ByRef dPo2 As Double, ByRef dPo3 As Double, ByRef dPo4 As Double, ByRef dPo5 As Double, ByRef dPo6 As Double, ByRef dPin As Double, _
+	                 ByRef Xq As Double, ByRef TmH As Double, ByRef TmL As Double, ByRef sError As String)
+		Dim HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas As Double
+		
+		sError = "OK"
+		'高圧側・低圧側の圧力
+		Call PSat(i1, Tcd, PH, "高圧側", sError)
+		If sError <> "OK" Then Exit Sub
+		Call PSat(i2, Tev, PL, "低圧側", sError)
+		If sError <> "OK" Then Exit Sub
+		If PL >= PH Then
+			sError = "低圧側の圧力が高圧側以上です"
+			Exit Sub
+		End If
+		If PL >= PcM Then
+			sError = "低圧側の圧力が臨界圧力以上です"
+			Exit Sub
+		End If
+		
+		'高圧側露点・沸点（臨界圧力以上では無し）
+		If PH < PcM Then
+			subProp.FTdew_P(PH, TPo2, dPo2)
+			subProp.FH_TD(TPo2, dPo2, hPo2)
+			subProp.FS_TD(TPo2, dPo2, sPo2)
+			subProp.FTbbl_P(PH, TPo3, dPo3)
+			subProp.FH_TD(TPo3, dPo3, hPo3)
+			subProp.FS_TD(TPo3, dPo3, sPo3)
+		Else
+			TPo2 = -999
+			TPo3 = -999
+		End If
+		
+		'膨張弁入口　0：サブクール(K)、1：出口温度
+		If i3 = 0 Then
+			If PH >= PcM Then
+				sError = "臨界圧力以上ではサブクールを指定できません"
+				Exit Sub
+			End If
+			TPo4 = TPo3 - msc
+		Else
+			TPo4 = msc + cTunit
+		End If
+		If TPo4 > Trnmax Or TPo4 < Trnmin Then
+			sError = "膨張弁入口温度が計算範囲外です"
+			Exit Sub
+		End If
+		' At or above the bubble point the valve inlet is the saturated liquid itself.
+		If PH < PcM And TPo4 >= TPo3 Then
+			TPo4 = TPo3
+			dPo4 = dPo3
+		Else
+			subProp.FD_PT(PH, TPo4, dPo4)
+		End If
+		subProp.FH_TD(TPo4, dPo4, hPo4)
+		subProp.FS_TD(TPo4, dPo4, sPo4)
+		
+		'低圧側露点と圧縮機入口　0：スーパーヒート(K)、1：入口温度
+		subProp.FTdew_P(PL, TPo6, dPo6)
+		subProp.FH_TD(TPo6, dPo6, hPo6)
+		subProp.FS_TD(TPo6, dPo6, sPo6)
+		If i4 = 0 Then
+			TPin = TPo6 + msh
+		Else
+			TPin = msh + cTunit
+		End If
+		If TPin > Trnmax Or TPin < Trnmin Then
+			sError = "圧縮機入口温度が計算範囲外です"
+			Exit Sub
+		End If
+		If TPin < TPo6 Then
+			sError = "圧縮機入口温度が低圧側露点より低いです"
+			Exit Sub
+		End If
+		If TPin = TPo6 Then
+			dPin = dPo6
+		Else
+			subProp.FD_PT(PL, TPin, dPin)
+		End If
+		subProp.FH_TD(TPin, dPin, hPin)
+		subProp.FS_TD(TPin, dPin, sPin)
+		
+		'圧縮機出口（等エントロピ圧縮）
+		subProp.FTD_PS(PH, sPin, TPo1, dPo1)
+		subProp.FH_TD(TPo1, dPo1, hPo1)
+		subProp.FS_TD(TPo1, dPo1, sPo1)
+		
+		'膨張弁出口　x=0：h一定、1：s一定
+		If x = 0 Then
+			hPo5 = hPo4
+			subProp.FVLeq_PH(PL, hPo5, Xq, TPo5, dPo5, sPo5, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
+		Else
+			sPo5 = sPo4
+			subProp.FVLeq_PS(PL, sPo5, Xq, TPo5, dPo5, hPo5, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
+		End If
+		
+		'代表温度(Δh／Δs)
+		TmH = (hPo1 - hPo4) / (sPo1 - sPo4)
+		TmL = (hPin - hPo5) / (sPin - sPo5)
+		
+	End Sub
+	
+	''' <summary>
+	''' Pressure P (kPa) of one side of the cycle from the combo index i: 0 the pressure Tin in
+	''' display units, 1 the dew pressure at the temperature Tin, 2 the pressure whose mean of dew
+	''' and bubble temperatures is Tin. sError gets a message naming sSide when Tin is out of range.
+	''' </summary>
+	Private Sub PSat(ByRef i As Integer, ByRef Tin As Double, ByRef P As Double, ByRef sSide As String, ByRef sError As String)
+		Dim T, Pbbl, Tdew, Tbbl, Dsat, Pl, Ph As Double
+		Dim iter As Integer
+		
+		If i = 0 Then
+			P = Tin * cPunit
+			If P > Prnmax Or P < Prnmin Then sError = sSide & "の圧力が計算範囲外です"
+			Exit Sub
+		End If
+		
+		T = Tin + cTunit
+		If T > Trnmax Or T < Trnmin Then
+			sError = sSide & "の温度が計算範囲外です"
+			Exit Sub
+		End If
+		If T >= TcM Then
+			sError = sSide & "の温度が臨界温度以上です"
+			Exit Sub
+		End If
+		
+		subProp.FPdew_T(T, P, Dsat)
+		If i = 2 Then
+			' The mean temperature rises with P from below T at the dew pressure to above T at
+			' the bubble pressure, so the two bracket it; a pure fluid gives Pl = Ph.
+			subProp.FPbbl_T(T, Pbbl, Dsat)
+			Pl = P
+			Ph = Pbbl
+			iter = 0
+			Do While (Ph - Pl) / Ph > 0.0000001 And iter < 100
+				P = 0.5 * (Pl + Ph)
+				subProp.FTdew_P(P, Tdew, Dsat)
+				subProp.FTbbl_P(P, Tbbl, Dsat)
+				If 0.5 * (Tdew + Tbbl) > T Then
+					Ph = P
+				Else
+					Pl = P
+				End If
+				iter = iter + 1
+			Loop
+			P = 0.5 * (Pl + Ph)
+		End If
+		
+	End Sub
+	
+	''' <summary>
 	''' Sets the display units and relabels the combo boxes. Internal values stay in K and kPa.
 	''' </summary>
 	Sub subEnv()
