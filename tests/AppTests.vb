@@ -1,0 +1,36 @@
+Imports Rcycle
+Imports Xunit
+
+<Collection("forms")>
+Public Class AppTests
+
+    <Fact>
+    Sub Start_loads_R32_and_shows_its_range()
+        Dim f As frmMain = Forms.Main()
+        Assert.Equal("R32", RNo)
+        Assert.Equal(Rcycle.My.MySettings.Default._sTunit, sTunit)
+        Assert.Equal(Rcycle.My.MySettings.Default._sPunit, sPunit)
+        Assert.StartsWith("R32　　計算可能範囲：温度=", f.lblRNo.Text)
+        Assert.Equal(5782.6, PcM, 1)
+    End Sub
+
+    <Fact>
+    Sub Units_dialog_relabels_and_saves_the_default()
+        Dim f As frmMain = Forms.Main()
+        Try
+            Forms.SetUnits(False, False, True)
+            Assert.Equal("凝縮温度(K)", f.cmbCycH.Items(1))
+            Assert.Equal("圧  力(kPa)", f.cmbDin1.Items(0))
+            Assert.EndsWith("K  圧力=" & (Prnmin).ToString("#0.0000") & "～" & Prnmax.ToString("#0.0") & "kPa", f.lblRNo.Text)
+            Assert.Equal("K", Rcycle.My.MySettings.Default._sTunit)
+            Assert.Equal("kPa", Rcycle.My.MySettings.Default._sPunit)
+            Forms.SetUnits(True, True)
+            Assert.Equal("温  度(℃)", f.cmbDin2.Items(0))
+            Assert.Contains("℃  圧力=", f.lblRNo.Text)
+            Assert.Equal("K", Rcycle.My.MySettings.Default._sTunit)
+        Finally
+            Rcycle.My.MySettings.Default.Reload()
+        End Try
+    End Sub
+
+End Class
