@@ -166,6 +166,7 @@ Public Class comPRprop
         cF0(0, 0) = -(1 - sref) / (Ri / MolW)
         FH_TD(Tref, Dref, href)
         cF0(1, 0) = (200 - href) / (Ri / MolW * Tred)
+        FH_TD(TcM, DcM, HcM)
 
         Trnmax0 = Trnmax
         Trnmin0 = Trnmin
@@ -1542,10 +1543,10 @@ Public Class comPRprop
                 Loop Until Math.Abs(P - P1) / P < 0.000001 And Math.Abs(H - H1) / H < 0.000001 Or iter > 30
             Else
                 If P >= PcM Then
-                    FD_PT(P, Tc, D)
-                    FH_TD(Tc, D, Hcal)
+                    FD_PT(P, TcM, D)
+                    FH_TD(TcM, D, Hcal)
                     If Hcal > H Then
-                        T1 = Tc
+                        T1 = TcM
                         H1 = Hcal
                         ' The enthalpy difference is used directly as the temperature step, as if
                         ' cp were 1.
@@ -1567,7 +1568,7 @@ Public Class comPRprop
                         FD_PT(P, T3, D)
                         FH_TD(T3, D, H3)
                     Else
-                        T2 = Tc
+                        T2 = TcM
                         H2 = Hcal
                         dT = Hcal - H
                         Do
@@ -1682,8 +1683,8 @@ Public Class comPRprop
             D = -999
         Else
             If P > 0.999 * PcM Then
-                FD_PT(P, Tc, D)
-                FS_TD(Tc, D, Sold)
+                FD_PT(P, TcM, D)
+                FS_TD(TcM, D, Sold)
                 If Math.Abs(S - Sold) / Sold < 0.1 Then
                     If P < PcM Then
                         FTdew_P(P, Tdew, Ddew)
@@ -1711,7 +1712,7 @@ Public Class comPRprop
                     Else
                         P1 = P
                         D1 = D
-                        T1 = Tc
+                        T1 = TcM
                         S1 = Sold
                     End If
 
@@ -1744,10 +1745,10 @@ Public Class comPRprop
             End If
 
             If P >= Pc Then
-                FD_PT(P, Tc, D)
-                FS_TD(Tc, D, Sold)
+                FD_PT(P, TcM, D)
+                FS_TD(TcM, D, Sold)
                 CpGuess = 1
-                T1 = Tc
+                T1 = TcM
                 iter = 0
                 Do Until Math.Abs(S - Sold) / S < 0.000001 Or iter > 50
                     ' From ds = cp·dT/T at constant pressure, T = T1·exp(ΔS/cp). Example: cp = 1
