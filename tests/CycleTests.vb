@@ -24,6 +24,7 @@ Public Class CycleTests
 
     Public Sub New()
         Forms.SetUnits(True, True)
+        f.冷凍サイクルToolStripMenuItem.PerformClick()
     End Sub
 
     Private Function Value(ByVal text As String, ByVal name As String) As Double
