@@ -20,6 +20,7 @@ Public Class AppTests
         Try
             Forms.SetUnits(False, False, True)
             Assert.Equal("凝縮温度(K)", f.cmbCycH.Items(1))
+            Assert.Equal("圧  力(kPa)", f.cmbCycL.Items(0))
             Assert.Equal("圧  力(kPa)", f.cmbDin1.Items(0))
             Assert.EndsWith("K  圧力=" & (Prnmin).ToString("#0.0000") & "～" & Prnmax.ToString("#0.0") & "kPa", f.lblRNo.Text)
             Assert.Equal("K", Rcycle.My.MySettings.Default._sTunit)
@@ -31,6 +32,19 @@ Public Class AppTests
         Finally
             Rcycle.My.MySettings.Default.Reload()
         End Try
+    End Sub
+
+    <Fact>
+    Sub Edit_menu_cuts_and_pastes_the_results_with_their_Japanese_text()
+        Dim f As frmMain = Forms.Main()
+        f.rtxtAns1.Clear()
+        f.rtxtAns1.SelectedText = "【R134a】 露点" & vbLf
+        f.SelectAllToolStripMenuItem.PerformClick()
+        f.CUTToolStripMenuItem.PerformClick()
+        Assert.Equal("", f.rtxtAns1.Text)
+        f.PasteToolStripMenuItem.PerformClick()
+        f.PasteToolStripMenuItem.PerformClick()
+        Assert.Equal("【R134a】 露点" & vbLf & "【R134a】 露点" & vbLf, f.rtxtAns1.Text)
     End Sub
 
 End Class

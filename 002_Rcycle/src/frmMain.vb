@@ -263,7 +263,8 @@ Public Class frmMain
         Dim iData As IDataObject = Clipboard.GetDataObject
 
         If Not iData Is Nothing AndAlso iData.GetDataPresent(DataFormats.Text) Then
-            rtxtAns1.Paste()
+            ' Unicode text: Mono's RichTextBox pastes through RTF, which garbles Japanese.
+            rtxtAns1.Paste(DataFormats.GetFormat(DataFormats.UnicodeText))
         End If
     End Sub
 
@@ -637,7 +638,18 @@ Public Class frmMain
         End Select
 
         'ファイル保存
-        rtxtAns1.SaveFile(SaveFileDialog1.FileName, rsType)
+        ' Mono's RichTextBox saves plain text as ASCII and writes characters above 255 into RTF as
+        ' \'XXXX, so both would lose the Japanese text; they are written here as UTF-8 text and
+        ' with RTF's \uN? escape instead.
+        Select Case rsType
+            Case RichTextBoxStreamType.PlainText
+                IO.File.WriteAllText(SaveFileDialog1.FileName, rtxtAns1.Text)
+            Case RichTextBoxStreamType.RichText
+                IO.File.WriteAllText(SaveFileDialog1.FileName, System.Text.RegularExpressions.Regex.Replace(rtxtAns1.Rtf, "\\'([0-9A-Fa-f]{4})", _
+                    Function(m) "\u" & ((Convert.ToInt32(m.Groups(1).Value, 16) Xor &H8000) - &H8000) & "?"))
+            Case Else
+                rtxtAns1.SaveFile(SaveFileDialog1.FileName, rsType)
+        End Select
 
     End Sub
 
@@ -662,7 +674,8 @@ Public Class frmMain
     End Sub
 
     Private Sub SelectAllToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SelectAllToolStripMenuItem.Click
-        rtxtAns1.SelectAll()
+        ' Mono's SelectAll selects nothing while the box is not focused, as when the menu is open.
+        rtxtAns1.Select(0, rtxtAns1.TextLength)
     End Sub
 
 

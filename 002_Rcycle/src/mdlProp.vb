@@ -890,6 +890,7 @@ Module mdlProp
 			frmMain.cmbCycH.Items.Add("平均温度(" & sTunit & ")")
 			frmMain.cmbCycH.SelectedIndex = 0
 		Else
+			frmMain.cmbCycH.Items(0) = "圧  力(" & sPunit & ")"
 			frmMain.cmbCycH.Items(1) = "凝縮温度(" & sTunit & ")"
 			frmMain.cmbCycH.Items(2) = "平均温度(" & sTunit & ")"
 		End If
@@ -900,6 +901,7 @@ Module mdlProp
 			frmMain.cmbCycL.Items.Add("平均温度(" & sTunit & ")")
 			frmMain.cmbCycL.SelectedIndex = 0
 		Else
+			frmMain.cmbCycL.Items(0) = "圧  力(" & sPunit & ")"
 			frmMain.cmbCycL.Items(1) = "蒸発温度(" & sTunit & ")"
 			frmMain.cmbCycL.Items(2) = "平均温度(" & sTunit & ")"
 		End If
