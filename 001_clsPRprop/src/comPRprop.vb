@@ -166,6 +166,7 @@ Public Class comPRprop
         cF0(0, 0) = -(1 - sref) / (Ri / MolW)
         FH_TD(Tref, Dref, href)
         cF0(1, 0) = (200 - href) / (Ri / MolW * Tred)
+        ' FTD_PH's near-critical test reads HcM, the enthalpy at TcM and DcM on this reference.
         FH_TD(TcM, DcM, HcM)
 
         Trnmax0 = Trnmax
@@ -1670,7 +1671,7 @@ Public Class comPRprop
 
     ''' <summary>
     ''' Returns T and D at P and S. Near the critical point (P above 0.999·PcM, S within 10 % of its
-    ''' value at Tc) it uses the Newton step of FTD_PH; elsewhere it searches T with D from FD_PT.
+    ''' value at TcM) it uses the Newton step of FTD_PH; elsewhere it searches T with D from FD_PT.
     ''' </summary>
     Sub FTD_PS(ByRef P As Double, ByRef S As Double, ByRef T As Double, ByRef D As Double)
         Dim CpGuess, D1, Dbbl, Ddew As Double
