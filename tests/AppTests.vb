@@ -6,12 +6,15 @@ Public Class AppTests
 
     <Fact>
     Sub Start_loads_R32_and_shows_its_range()
-        Dim f As frmMain = Forms.Main()
-        Assert.Equal("R32", RNo)
-        Assert.Equal(Rcycle.My.MySettings.Default._sTunit, sTunit)
-        Assert.Equal(Rcycle.My.MySettings.Default._sPunit, sPunit)
-        Assert.StartsWith("R32　　計算可能範囲：温度=", f.lblRNo.Text)
-        Assert.Equal(5782.6, PcM, 1)
+        Forms.Refrigerant("R134a")
+        Using f As New frmMain()
+            f.Show()
+            Assert.Equal("R32", RNo)
+            Assert.Equal(Rcycle.My.MySettings.Default._sTunit, sTunit)
+            Assert.Equal(Rcycle.My.MySettings.Default._sPunit, sPunit)
+            Assert.StartsWith("R32　　計算可能範囲：温度=", f.lblRNo.Text)
+            Assert.Equal(5782.6, PcM, 1)
+        End Using
     End Sub
 
     <Fact>
