@@ -202,6 +202,9 @@ Public Class LibraryTests
             prop.FH_TD(T1 - 6, D1, H)
             prop.FTD_PH(P, H, T, D)
             Near(T1 - 6, T, 0.001)
+            prop.FTD_PH2(P, H, T, D)
+            Near(T1 - 6, T, 0.01)
+            Near(D1, D, D1 * 0.0001)
         Next
         ' Near the critical point FTD_PH takes its Newton branch, which starts from HcM.
         Load("R407C")

@@ -1355,10 +1355,10 @@ Public Class comPRprop
         Else
             iter = 0
             If P >= PcM Then
-                FD_PT(P, Tc, D)
-                FH_TD(Tc, D, Hcal)
+                FD_PT(P, TcM, D)
+                FH_TD(TcM, D, Hcal)
                 If Hcal > H Then
-                    T1 = Tc
+                    T1 = TcM
                     H1 = Hcal
                     dT = Hcal - H
                     Do
@@ -1373,7 +1373,7 @@ Public Class comPRprop
                     FD_PT(P, T3, D)
                     FH_TD(T3, D, H3)
                 Else
-                    T2 = Tc
+                    T2 = TcM
                     H2 = Hcal
                     dT = Hcal - H
                     Do
