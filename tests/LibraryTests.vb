@@ -35,6 +35,8 @@ Public Class LibraryTests
         prop.FPbbl_T(T, P, D)
         Near(292.8, P, 0.05)
         Near(1294.8, D * MolW, 0.1)
+        prop.FP_TD(T, D, P2)
+        Near(P, P2, P * 0.0000001)
         prop.FPdew_T(T, P2, D2)
         Near(P, P2, 0.01)
         Near(14.43, D2 * MolW, 0.01)
@@ -46,6 +48,11 @@ Public Class LibraryTests
         Near(1294.8, D * MolW, 13)
         prop.FDdew_T(T, D)
         Near(14.43, D * MolW, 0.3)
+        ' FTdew_P starts from its own fit, whatever density the caller passes in.
+        D = 1
+        prop.FTdew_P(0.9 * PcM, T2, D)
+        prop.FPdew_T(T2, P2, D2)
+        Near(D2, D, D2 * 0.0001)
 
         Load("R407C")
         prop.FPbbl_T(T, P, D)
@@ -54,6 +61,12 @@ Public Class LibraryTests
         prop.FTbbl_P(P2, T2, D)
         prop.FTdew_P(P, T, D)
         Assert.True(T - 273.15 > 3 And 273.15 - T2 > 3)
+        ' Inside the glide FD_PT interpolates between the saturated densities at T.
+        prop.FPbbl_T(273.15, P, D)
+        prop.FPdew_T(273.15, P2, D2)
+        Dim Dm As Double
+        prop.FD_PT(P2 + 0.9 * (P - P2), 273.15, Dm)
+        Assert.InRange(Dm, 0.5 * (D + D2), D)
     End Sub
 
     <Fact>
@@ -94,6 +107,7 @@ Public Class LibraryTests
         Near(Hl - T * Sl, Gl, 0.01)
         prop.FFug_TD(T, Dl, Fl) : prop.FFug_TD(T, Dv, Fv)
         Near(Fl, Fv, Fl * 0.0001)
+        Assert.InRange(Fv, 0.9 * P, P)
         prop.FU_TD(T, Dv, U)
         Near(Hv - P / (Dv * MolW), U, 0.001)
         prop.FHE_TD(T, Dv, HE)
@@ -130,6 +144,13 @@ Public Class LibraryTests
         prop.FFr_TD(T, Dv, Tau, Del, FFr, DFrd, D2Frdd, TFrT)
         prop.FP_TD(T, Dv, P1)
         Near(Dv * 8.314462 * T * (1 + DFrd), P1, P1 * 0.0001)
+        ' K2 through the exponential terms of R125 and the non-analytic terms of R744.
+        Load("R125")
+        prop.FJK_TD(320, 8, J, K, K2)
+        Near(K, K2, Math.Abs(K2) * 0.0001)
+        Load("R744")
+        prop.FJK_TD(300, 20, J, K, K2)
+        Near(K, K2, Math.Abs(K2) * 0.0001)
     End Sub
 
     <Fact>

@@ -43,7 +43,7 @@ Public Class PropertyTabTests
         ' Saturation from one value, and T-S in the dome of a blend takes P between Pbbl and Pdew.
         Assert.Contains("露点：P =0.2928MPa", Calc(1, "0", 0, ""))
         Forms.Refrigerant("R407C")
-        Assert.Contains("[二相]  Xq=0.510" & vbLf & "    P =0.51322MPa", Calc(1, "0", 3, "1.4").Replace(vbCr, ""))
+        Assert.Contains("[二相]  Xq=0.510" & vbLf & "    P =0.51323MPa", Calc(1, "0", 3, "1.4").Replace(vbCr, ""))
     End Sub
 
     <Fact>

@@ -253,6 +253,7 @@ Public Class comPRprop
                 FP_TD(T, D1, P1)
                 iter = iter + 1
             Loop
+            Dbbl = D1
 
             If Tr > 1 Then
                 D1 = Dbbl
@@ -314,7 +315,7 @@ Public Class comPRprop
 
     ''' <summary>
     ''' Returns the dew pressure and vapour density at T, built like FPbbl_T from the dew fits cPdew
-    ''' and FDdew_T. Here the Newton result is stored in Ddew.
+    ''' and FDdew_T. As there, the Newton result is stored in Ddew.
     ''' </summary>
     Sub FPdew_T(ByRef T As Double, ByRef P As Double, ByRef Ddew As Double)
         Dim P1, P2, P3 As Double
@@ -612,8 +613,8 @@ Public Class comPRprop
                 Ddew = -999
             Else
                 T = Tr * Tredap
-                FP_TD(T, Ddew, Pcal)
                 FDdew_T(T, Ddew)
+                FP_TD(T, Ddew, Pcal)
                 Do Until Math.Abs(Pcal - P) / P < 0.0000001
                     DPrev = Ddew
                     PPrev = Pcal
@@ -796,8 +797,10 @@ Public Class comPRprop
                             D = -999
                             Exit Sub
                         End If
+                        FTbbl_P(P, Tlow, D1)
+                        FTdew_P(P, Thigh, D2)
                         Frac = (T - Tlow) / (Thigh - Tlow)
-                        D = Frac * Dbbl + (1 - Frac) * Ddew
+                        D = Frac * Ddew + (1 - Frac) * Dbbl
                         Exit Sub
                     End If
                 End If
@@ -812,9 +815,9 @@ Public Class comPRprop
                 Do Until Math.Abs(Pcal - P) / P < 0.0000001 Or iter > 50
                     If P3 - P1 = 0 Or D3 - D1 = 0 Then MsgBox("FD_PTエラー", MsgBoxStyle.OkOnly)
                     Expo = Math.Log((D2 - D1) / (D3 - D1)) / Math.Log((P2 - P1) / (P3 - P1))
+                    If Expo > 10 Then Expo = 1
                     Coef = (D2 - D1) / Math.Abs(P2 - P1) ^ Expo
                     D = Coef * Math.Abs(P - P1) ^ Expo + D1
-                    If Expo > 10 Then Expo = 1
                     FP_TD(T, D, Pcal)
                     If P3 > P And P3 < P2 Then
                         P2 = P3
@@ -1156,7 +1159,7 @@ Public Class comPRprop
                     Else
                         D = 1.2 * DcM
                     End If
-                    Dold = Dc
+                    Dold = DcM
                     Hold = Hcal
                 End If
                 FH_TD(T, D, Hcal)
@@ -1255,7 +1258,7 @@ Public Class comPRprop
                     Dold = D
                     Sold = Scal
                     D = 1 / ((S - Scal) * dVdS + 1 / D)
-                    If D <= 0 Then D = 0.4 * D
+                    If D <= 0 Then D = 0.4 * Dold
                     FS_TD(T, D, Scal)
                     iter = iter + 1
                 Loop
@@ -1408,14 +1411,14 @@ Public Class comPRprop
                     CpGuess = 1
                     T2 = Tdew
                     H2 = Hdew
-                    dT = (H2 - Hcal) / CpGuess
+                    dT = (H - Hdew) / CpGuess
                     Do
                         H1 = H2
                         T1 = T2
                         T2 = T2 + dT
                         FD_PT(P, T2, D)
                         FH_TD(T2, D, H2)
-                    Loop Until Hcal <= H
+                    Loop Until H <= H2
                     T = T1 + (H - H1) * (T2 - T1) / (H2 - H1)
                     FD_PT(P, T, D)
                     FH_TD(T, D, Hcal)
@@ -1827,8 +1830,8 @@ Public Class comPRprop
         Del = D / Dred
         DFrd = DFr_dD(Tau, Del)
         FP_TD(T, D, Pcal)
-        ' LnF is the log fugacity coefficient Fr + DFrd - ln Z, with Z = Pcal/(D·RMW·T).
-        LnF = -Math.Log(Pcal / D / RMW / T) + Fr(Tau, Del) + DFrd
+        ' LnF is the log fugacity coefficient Fr + DFrd - ln Z, with Z = Pcal/(D·Ri·T).
+        LnF = -Math.Log(Pcal / D / Ri / T) + Fr(Tau, Del) + DFrd
         F = Math.Exp(LnF) * Pcal
     End Sub
 

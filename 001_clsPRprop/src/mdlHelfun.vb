@@ -244,10 +244,16 @@ Module mdlHelfun
                                       + 2 * cFr3(i, 5) * cFr3(i, 1) * (BUFF2 ^ (cFr3(i, 1) - 1)))
             BUFF8 = cFr3(i, 2) * (BUFF4 ^ (cFr3(i, 2) - 1)) * BUFF7
             BUFF9 = (2 * cFr3(i, 6) * BUFF2 - 1) * 2 * cFr3(i, 6) * Buff5
-            BUFF1 = BUFF7 / BUFF10 + (BUFF2) _
+            ' At Del = 1, BUFF7 / BUFF10 is 0/0 while the second Del-derivative of Delta goes to
+            ' zero, so it is taken as zero there, as the first-derivative functions guard Delta = 0.
+            If BUFF10 = 0.0 Then
+                BUFF1 = 0.0
+            Else
+                BUFF1 = BUFF7 / BUFF10 + (BUFF2) _
                                 * (4 * cFr3(i, 5) * cFr3(i, 1) * (cFr3(i, 1) - 1) * (BUFF2 ^ (cFr3(i, 1) - 2)) _
                                    + 2 * (cFr3(i, 4) ^ 2) * 1 / (cFr3(i, 3) ^ 2) * ((BUFF2 ^ (0.5 / cFr3(i, 3) - 1)) ^ 2) _
                                    + cFr3(i, 4) * BUFF3 * 4 / cFr3(i, 3) * (0.5 / cFr3(i, 3) - 1) * (BUFF2 ^ (0.5 / cFr3(i, 3) - 2)))
+            End If
             Fbuff2 = cFr3(i, 2) * ((BUFF4 ^ (cFr3(i, 2) - 1)) * BUFF1 _
                                         + (cFr3(i, 2) - 1) * (BUFF4 ^ (cFr3(i, 2) - 2)) * (BUFF7 ^ 2))
             BUFF0 = BUFF0 + (Del ^ 2) * cFr3(i, 0) * ((BUFF4 ^ cFr3(i, 2)) _
@@ -293,17 +299,20 @@ Module mdlHelfun
         For i = 0 To nFr(2) - 1
             BUFF13 = Del - cFr2(i, 8)
             BUFF14 = BUFF13 ^ cFr2(i, 3)
-            BUFF15 = BUFF14 / Del
-            BUFF2 = BUFF15 / Del
+            BUFF15 = BUFF13 ^ (cFr2(i, 3) - 1)
+            BUFF2 = BUFF13 ^ (cFr2(i, 3) - 2)
             BUFF1 = (cFr2(i, 4) ^ 2) * (cFr2(i, 3) ^ 2) * BUFF14 - cFr2(i, 4) * cFr2(i, 3) _
                      * (cFr2(i, 3) - 1)
             BUFF10 = (Del ^ 2) * BUFF2 * BUFF1 - 2 * Del * cFr2(i, 2) * cFr2(i, 4) * cFr2(i, 3) * BUFF15 _
                                 + cFr2(i, 2) * (cFr2(i, 2) - 1)
             BUFF11 = (cFr2(i, 2) - 2 - cFr2(i, 4) * cFr2(i, 3) * Del * BUFF15) * BUFF10
-            BUFF11 = BUFF11 + BUFF1 * (2 * (Del ^ 2) * BUFF2 + (Del ^ 3) * (cFr2(i, 3) - 2) * BUFF2 / Del)
+            BUFF11 = BUFF11 + BUFF1 * 2 * (Del ^ 2) * BUFF2
+            ' The (Del - column 8)^(column 3 - 3) part has a zero factor when column 3 is 2, and
+            ' would give 0 times infinity at Del equal to column 8.
+            If cFr2(i, 3) <> 2 Then BUFF11 = BUFF11 + BUFF1 * (Del ^ 3) * (cFr2(i, 3) - 2) * BUFF13 ^ (cFr2(i, 3) - 3)
             BUFF11 = BUFF11 + (Del ^ 3) * BUFF2 * (cFr2(i, 4) ^ 2) * (cFr2(i, 3) ^ 3) * BUFF15 _
                                     - 2 * Del * cFr2(i, 2) * cFr2(i, 3) * cFr2(i, 4) * BUFF15 _
-                                    - 2 * (Del ^ 2) * cFr2(i, 3) * cFr2(i, 4) * (cFr2(i, 3) - 1) * BUFF2
+                                    - 2 * (Del ^ 2) * cFr2(i, 2) * cFr2(i, 3) * cFr2(i, 4) * (cFr2(i, 3) - 1) * BUFF2
             BUFF0 = BUFF0 + BUFF11 * cFr2(i, 0) * (Tau ^ cFr2(i, 1)) * (Del ^ cFr2(i, 2)) _
                                    * Math.Exp(-1 * cFr2(i, 4) * ((Del - cFr2(i, 8)) ^ cFr2(i, 3))) _
                                    * Math.Exp(-1 * cFr2(i, 6) * ((Tau - cFr2(i, 7)) ^ cFr2(i, 5)))
@@ -321,15 +330,29 @@ Module mdlHelfun
                                       + 2.0 * cFr3(i, 5) * cFr3(i, 1) * (BUFF3 ^ (cFr3(i, 1) - 1.0)))
             BUFF9 = cFr3(i, 2) * (Buff5 ^ (cFr3(i, 2) - 1.0)) * BUFF8
             BUFF11 = (2 * cFr3(i, 6) * BUFF3 - 1) * 2 * cFr3(i, 6) * BUFF6
-            BUFF10 = BUFF8 / BUFF2 + BUFF3 * (4 * cFr3(i, 5) * cFr3(i, 1) * (cFr3(i, 1) - 1) * (BUFF3 ^ (cFr3(i, 1) - 2.0)) _
+            ' BUFF10 and BUFF13 are the second and third Del-derivatives of Delta; both go to zero
+            ' at Del = 1, where the expressions would give 0/0, as in D2Fr_dD2.
+            If BUFF2 = 0.0 Then
+                BUFF10 = 0.0
+                BUFF13 = 0.0
+            Else
+                BUFF10 = BUFF8 / BUFF2 + BUFF3 * (4 * cFr3(i, 5) * cFr3(i, 1) * (cFr3(i, 1) - 1) * (BUFF3 ^ (cFr3(i, 1) - 2.0)) _
                                     + 2.0 * (cFr3(i, 4) ^ 2) * 1 / (cFr3(i, 3) ^ 2) * ((BUFF3 ^ _
                                      (0.5 / cFr3(i, 3) - 1.0)) ^ 2) _
                                     + cFr3(i, 4) * BUFF4 * 4 / cFr3(i, 3) * (0.5 / cFr3(i, 3) - 1.0) * (BUFF3 ^ (0.5 / cFr3(i, 3) - 2.0)))
+                BUFF13 = BUFF2 * (6.0 * (cFr3(i, 4) / cFr3(i, 3)) ^ 2 * (1 / cFr3(i, 3) - 1.0) * ((BUFF3 ^ (0.5 / cFr3(i, 3) - 1.0)) ^ 2) _
+                                    + cFr3(i, 4) * BUFF4 * 4 / cFr3(i, 3) * (1 / cFr3(i, 3) - 1.0) * (0.5 / cFr3(i, 3) - 1.0) * (BUFF3 ^ (0.5 / cFr3(i, 3) - 2.0)) _
+                                    + 4 * cFr3(i, 5) * cFr3(i, 1) * (2 * cFr3(i, 1) - 1) * (cFr3(i, 1) - 1) * (BUFF3 ^ (cFr3(i, 1) - 2.0)))
+            End If
             BUFF12 = cFr3(i, 2) * ((Buff5 ^ (cFr3(i, 2) - 1)) * BUFF10 _
                              + (cFr3(i, 2) - 1) * (Buff5 ^ (cFr3(i, 2) - 2.0)) * (BUFF8 ^ 2))
-            BUFF0 = BUFF0 + (Del ^ 2) * cFr3(i, 0) * ((Buff5 ^ cFr3(i, 2)) * _
-                                           (2.0 * BUFF7 + Del * BUFF11) + 2.0 * BUFF9 * _
-                                           (BUFF6 + Del * BUFF7) + BUFF12 * Del * BUFF6)
+            ' Third derivatives of Delta^b and of the exponential, then Del^3 times the third
+            ' derivative of Del·Delta^b·exp: 3·(second derivative of the product) + Del·(third).
+            BUFF14 = cFr3(i, 2) * ((Buff5 ^ (cFr3(i, 2) - 1)) * BUFF13 + 3.0 * (cFr3(i, 2) - 1) * (Buff5 ^ (cFr3(i, 2) - 2.0)) * BUFF8 * BUFF10 _
+                             + (cFr3(i, 2) - 1) * (cFr3(i, 2) - 2) * (Buff5 ^ (cFr3(i, 2) - 3.0)) * (BUFF8 ^ 3))
+            BUFF15 = 4 * (cFr3(i, 6) ^ 2) * BUFF2 * (3.0 - 2 * cFr3(i, 6) * BUFF3) * BUFF6
+            BUFF0 = BUFF0 + (Del ^ 3) * cFr3(i, 0) * (3.0 * ((Buff5 ^ cFr3(i, 2)) * BUFF11 + 2.0 * BUFF9 * BUFF7 + BUFF12 * BUFF6) _
+                                           + Del * ((Buff5 ^ cFr3(i, 2)) * BUFF15 + 3.0 * BUFF9 * BUFF11 + 3.0 * BUFF12 * BUFF7 + BUFF14 * BUFF6))
 
 
         Next i

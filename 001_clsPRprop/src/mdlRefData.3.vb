@@ -349,8 +349,7 @@ Partial Module mdlRefData
         Pc = 3761.0           'Critical pressure [kPa]
         Dc = 5.12845          'Critical density [mol/L]
         Omega = 0.2615
-        DipM = 2.34
-        DipM = 1.978          'Dipole moment in debye
+        DipM = 2.34           'Dipole moment in debye
 
         Trnmax = 650.0#       'Upper temperature limit [K]
         Trnmin = 161.34       'Lower temperature limit [K]

@@ -606,6 +606,7 @@ Public Class frmMain
         Else
             e.HasMorePages = True
         End If
+        ft.Dispose()
 
     End Sub
 

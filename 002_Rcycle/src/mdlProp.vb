@@ -129,7 +129,7 @@ Module mdlProp
 					' and negative densities are rejected.
 					D = Din2 / MolW
 					If D > Drnmax Or D <= 0 Then
-						MsgBox("密度の計算可能範囲は  ρ <" & CStr(Drnmax) & "(kg/m3)です。", , "入力エラー")
+						MsgBox("密度の計算可能範囲は  ρ <" & CStr(Drnmax * MolW) & "(kg/m3)です。", , "入力エラー")
 						Exit Sub
 					End If
 					PTD = PTD & "D"
