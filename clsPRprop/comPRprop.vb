@@ -33,7 +33,6 @@ Public Class comPRprop
     Sub GetRefData(ByRef RNo As String, ByRef Trnmax0 As Double, ByRef Trnmin0 As Double, ByRef Prnmax0 As Double, ByRef Prnmin0 As Double, ByRef Drnmax0 As Double, ByRef PcM0 As Double, ByRef TcM0 As Double, ByRef DcM0 As Double, ByRef Mol0 As Double)
         Dim Dsat, Dref, Psat, Pref As Double
         Dim Dr1, Dr2 As Double
-        Dim StartTime As DateTime = DateTime.Now
         ' Counts are cleared before the loader runs, so a refrigerant whose loader leaves them
         ' unset gets no saturated-state corrections. With a count of zero the sums in the FVLeq
         ' routines make no pass.
@@ -163,9 +162,9 @@ Public Class comPRprop
         Tref = 273.15
         FPbbl_T(Tref, Pref, Dref)
         FS_TD(Tref, Dref, sref)
-        cF0(0, 0) = -(1 - sref) / (Ri / MolW)
+        cF0(0, 0) = -(1 - sref) / RMW
         FH_TD(Tref, Dref, href)
-        cF0(1, 0) = (200 - href) / (Ri / MolW * Tred)
+        cF0(1, 0) = (200 - href) / (RMW * Tred)
         ' FTD_PH's near-critical test reads HcM, the enthalpy at TcM and DcM on this reference.
         FH_TD(TcM, DcM, HcM)
 
@@ -678,17 +677,14 @@ Public Class comPRprop
     ''' </summary>
     Sub FD_PT(ByRef P As Double, ByRef T As Double, ByRef D As Double)
         Dim Dbbl, Ddew, P1, P2, P3, Pbbl, Pcal, Pdew, Tlow, Thigh As Double
-        Dim Aconst, Beta, Ratio, Coef, D1, D2, D3, Incr, dDdP, Eps As Double
-        Dim Psave(10) As Double
+        Dim Aconst, Beta, Ratio, Coef, D1, D2, D3, Incr, dDdP As Double
         Dim iter As Integer
         Dim Expo As Double
-        Dim Dsave(10) As Double
         Dim Frac As Double
 
         If P = -999 Or T = -999 Then
             D = -999
         Else
-            Eps = 0.000001
             If Math.Abs(P - PcM) / P < 0.001 And Math.Abs(T - TcM) / T < 0.001 Then
                 If Math.Abs(P - PcM) / P < 0.0000001 And Math.Abs(T - TcM) / T < 0.0000001 Then
                     D = DcM
@@ -1013,13 +1009,11 @@ Public Class comPRprop
     ''' </summary>
     Sub FThC_TD(ByRef T As Double, ByRef D As Double, ByRef ThC As Double)
         Dim Vis As Double
-        Dim Cp, Cv, Dm, Dp, dD, Chi, ChiRef, Del, DFrd, D2Frdd, dPdD, Dr, Tx, GamC, GamExp As Double
-        Dim iFlag As Integer
-        Dim kB, Nu, Omega0, OmegaC, Pm, Pp, Pi, Qd, R0, ThC0, ThCC, ThCR, Tr, Dx, Tref, Xi, Xi0, Tau As Double
+        Dim Cp, Cv, Dm, Dp, dD, Chi, ChiRef, Del, DFrd, D2Frdd, dPdD, Dr, GamC, GamExp As Double
+        Dim kB, Nu, Omega0, OmegaC, Pm, Pp, Pi, Qd, R0, ThC0, ThCC, ThCR, Tr, Tref, Xi, Xi0, Tau As Double
         Dim i, j As Integer
 
         If T < Trnmin Or D < 0 Then ThC = -999
-        iFlag = 1
         Tr = T / TredThC
         Dr = D / DredThC
 
@@ -1074,7 +1068,7 @@ Public Class comPRprop
         Tref = 1.5 * Tc
         ' ChiRef is evaluated at Tref = 1.5·Tc with the unchanged Del, so it uses the same
         ' density.
-        Tau = Tred / (1.5 * Tc)
+        Tau = Tred / Tref
         DFrd = DFr_dD(Tau, Del)
         D2Frdd = D2Fr_dD2(Tau, Del)
         ChiRef = 1 / (Ri * Tref * (1 + 2 * DFrd + D2Frdd))
@@ -1099,12 +1093,10 @@ Public Class comPRprop
     ''' </summary>
     Sub FVis_TD(ByRef T As Double, ByRef D As Double, ByRef Vis As Double)
         Dim Dcp, Dr As Double
-        Dim iFlag As Integer
         Dim Tr, Vis0, VisR As Double
         Dim i, j As Integer
 
         If T < Trnmin Or D < 0 Then Vis = -999
-        iFlag = 1
         Tr = T / TredVis
         Dr = D / DredVis
 
@@ -1823,8 +1815,6 @@ Public Class comPRprop
 
     Sub FFug_TD(ByRef T As Double, ByRef D As Double, ByRef F As Double)
         Dim Del, DFrd As Double
-        Dim Work6(6) As Double
-        Dim Work4(4) As Double
         Dim Pcal, LnF As Double
         Dim Tau As Double = Tred / T
         Del = D / Dred

@@ -413,40 +413,39 @@ Module mdlHelfun
     Function F0(ByRef T As Double, ByRef D As Double) As Double
         'This is the ideal gas energy F0=A/RT per molar 
         Dim i As Integer
-        ' This local Tred hides the module-level reducing temperature, so that one has to be
-        ' qualified with mdlPublic. Unlike Fr, F0 takes dimensional T and D and reduces them here.
-        Dim Tred As Double = mdlPublic.Tred / T
+        ' Unlike Fr, F0 takes dimensional T and D and reduces them here.
+        Dim Tau As Double = Tred / T
         ' D must be positive, because Math.Log gives negative infinity at zero and NaN below it.
-        Dim Dred As Double = D / mdlPublic.Dred
-        ' Rows 0 to 2 of cF0 are fixed: the constant, the factor of Tred and the factor of
-        ' ln(Tred). That is why the loop starts at row 3.
-        Dim BUFF As Double = Math.Log(Dred) + cF0(0, 0) + cF0(1, 0) * Tred + cF0(2, 0) * Math.Log(Tred)
+        Dim Del As Double = D / Dred
+        ' Rows 0 to 2 of cF0 are fixed: the constant, the factor of Tau and the factor of
+        ' ln(Tau). That is why the loop starts at row 3.
+        Dim BUFF As Double = Math.Log(Del) + cF0(0, 0) + cF0(1, 0) * Tau + cF0(2, 0) * Math.Log(Tau)
         For i = 3 To nF0 - 1
             ' Column 2 doubles as a flag. Zero selects a power term; any other value is the factor
-            ' c in a ln(1 - exp(-c*Tred)) term.
+            ' c in a ln(1 - exp(-c*Tau)) term.
             If cF0(i, 2) = 0 Then
-                BUFF = BUFF + cF0(i, 0) * (Tred ^ cF0(i, 1))
+                BUFF = BUFF + cF0(i, 0) * (Tau ^ cF0(i, 1))
             Else
-                BUFF = BUFF + cF0(i, 0) * Math.Log(1 - Math.Exp(-cF0(i, 2) * Tred))
+                BUFF = BUFF + cF0(i, 0) * Math.Log(1 - Math.Exp(-cF0(i, 2) * Tau))
             End If
         Next i
         F0 = BUFF
     End Function
     Function TF0_dT(ByRef T As Double) As Double
         Dim i As Integer
-        Dim Tred As Double = mdlPublic.Tred / T
+        Dim Tau As Double = Tred / T
         Dim BUFF1 As Double
-        ' The result is Tred times dF0/dTred. ln(Dred) drops out of this derivative, which is why
+        ' The result is Tau times dF0/dTau. ln(Del) drops out of this derivative, which is why
         ' no density argument is needed.
-        Dim BUFF As Double = cF0(1, 0) * Tred + cF0(2, 0)
+        Dim BUFF As Double = cF0(1, 0) * Tau + cF0(2, 0)
         For i = 3 To nF0 - 1
             If cF0(i, 2) = 0 Then
-                BUFF = BUFF + cF0(i, 0) * cF0(i, 1) * (Tred ^ cF0(i, 1))
+                BUFF = BUFF + cF0(i, 0) * cF0(i, 1) * (Tau ^ cF0(i, 1))
             Else
-                BUFF1 = Math.Exp(-cF0(i, 2) * Tred)
-                ' With e = exp(-c*Tred), the expression Tred*c*e/(1 - e) is Tred times the
+                BUFF1 = Math.Exp(-cF0(i, 2) * Tau)
+                ' With e = exp(-c*Tau), the expression Tau*c*e/(1 - e) is Tau times the
                 ' derivative of ln(1 - e).
-                BUFF = BUFF + cF0(i, 0) * cF0(i, 2) * BUFF1 / (1 - BUFF1) * Tred
+                BUFF = BUFF + cF0(i, 0) * cF0(i, 2) * BUFF1 / (1 - BUFF1) * Tau
             End If
         Next i
 
@@ -456,17 +455,17 @@ Module mdlHelfun
     '/////////////////////////
     Function T2F0_dTT(ByRef T As Double) As Double
         Dim i As Integer
-        Dim Tred As Double = mdlPublic.Tred / T
+        Dim Tau As Double = Tred / T
         Dim BUFF1 As Double
-        ' The result is Tred^2 times the second derivative. The ln(Tred) row contributes -cF0(2,
+        ' The result is Tau^2 times the second derivative. The ln(Tau) row contributes -cF0(2,
         ' 0), and the constant and linear rows vanish.
         Dim BUFF As Double = -cF0(2, 0)
         For i = 3 To nF0 - 1
             If cF0(i, 2) = 0 Then
-                BUFF = BUFF + cF0(i, 0) * cF0(i, 1) * (cF0(i, 1) - 1) * (Tred ^ cF0(i, 1))
+                BUFF = BUFF + cF0(i, 0) * cF0(i, 1) * (cF0(i, 1) - 1) * (Tau ^ cF0(i, 1))
             Else
-                BUFF1 = Math.Exp(-cF0(i, 2) * Tred)
-                BUFF = BUFF - cF0(i, 0) * (cF0(i, 2) ^ 2) * BUFF1 / ((1 - BUFF1) ^ 2) * (Tred ^ 2)
+                BUFF1 = Math.Exp(-cF0(i, 2) * Tau)
+                BUFF = BUFF - cF0(i, 0) * (cF0(i, 2) ^ 2) * BUFF1 / ((1 - BUFF1) ^ 2) * (Tau ^ 2)
             End If
         Next i
 
@@ -502,14 +501,14 @@ Module mdlHelfun
     '//////////////////////
     'This is dP/d(density) which is adjusted by Ri*T
     Function dP_dD(ByRef T As Double, ByRef D As Double) As Double
-        Dim Tred As Double = mdlPublic.Tred / T
-        Dim Dred As Double = D / mdlPublic.Dred
+        Dim Tau As Double = Tred / T
+        Dim Del As Double = D / Dred
         Dim DFRRD As Double
         ' The residual functions take reduced Tau and Del, so T and D are converted first.
-        DFRRD = DFr_dD(Tred, Dred)
+        DFRRD = DFr_dD(Tau, Del)
 
         Dim D2FRRDD As Double
-        D2FRRDD = D2Fr_dD2(Tred, Dred)
+        D2FRRDD = D2Fr_dD2(Tau, Del)
 
         '# This is just an aproximation as eq.
         '# Look at the appendix of Mclinden textbook for detail derivation
