@@ -1,5 +1,3 @@
-Imports PProp_dll.mdlProp
-
 Public Class frmEnv
 
     Private Sub btnEnv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnv.Click

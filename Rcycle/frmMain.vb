@@ -1,12 +1,9 @@
 Public Class frmMain
 
     Private subProp As New clsPRprop.comPRprop
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         '*初期設定*******************
-        Dim d As Date = Date.Now
-        Dim y As Integer = d.Year
-
         RNo = "R32"
 
 
@@ -54,7 +51,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub btnCyc_Click_1(sender As Object, e As EventArgs) Handles btnCyc.Click
+    Private Sub btnCyc_Click(sender As Object, e As EventArgs) Handles btnCyc.Click
 
         '冷凍サイクル計算実行
         '変数定義****************************
@@ -156,7 +153,7 @@ Public Class frmMain
         ' CycPF leaves sError as "OK" on success and replaces it with a message on failure. Any
         ' other value prints that message instead of the results.
         If sError = "OK" Then
-            Dim dummys As String = ""
+            Dim sLine As String = ""
 
             ' Per-kg figures from state-point enthalpies: compression work = discharge minus
             ' suction. Recovered work = valve inlet minus valve outlet. Heating = discharge minus
@@ -199,27 +196,27 @@ Public Class frmMain
                 & ")    T(" & sTunit & ")     H(kJ/kg)  S(kJ/kgK) ρ(kg/m3)    Xq" & ControlChars.CrLf
 
             '圧縮機入口
-            Call sPTHSD(PL, TPin, hPin, sPin, dPin, dummys)
-            rtxtAns1.SelectedText = " 　 圧縮機入口：" & dummys & ControlChars.CrLf
+            Call sPTHSD(PL, TPin, hPin, sPin, dPin, sLine)
+            rtxtAns1.SelectedText = " 　 圧縮機入口：" & sLine & ControlChars.CrLf
             '圧縮機出口
-            Call sPTHSD(PH, TPo1, hPo1, sPo1, dPo1, dummys)
-            rtxtAns1.SelectedText = "  　圧縮機出口：" & dummys & ControlChars.CrLf
+            Call sPTHSD(PH, TPo1, hPo1, sPo1, dPo1, sLine)
+            rtxtAns1.SelectedText = "  　圧縮機出口：" & sLine & ControlChars.CrLf
             '高圧側露点
-            Call sPTHSD(PH, TPo2, hPo2, sPo2, dPo2, dummys)
-            rtxtAns1.SelectedText = "  　高圧側露点：" & dummys & ControlChars.CrLf
+            Call sPTHSD(PH, TPo2, hPo2, sPo2, dPo2, sLine)
+            rtxtAns1.SelectedText = "  　高圧側露点：" & sLine & ControlChars.CrLf
             '高圧側沸点
-            Call sPTHSD(PH, TPo3, hPo3, sPo3, dPo3, dummys)
-            rtxtAns1.SelectedText = "  　高圧側沸点：" & dummys & ControlChars.CrLf
+            Call sPTHSD(PH, TPo3, hPo3, sPo3, dPo3, sLine)
+            rtxtAns1.SelectedText = "  　高圧側沸点：" & sLine & ControlChars.CrLf
             '膨張弁入口
-            Call sPTHSD(PH, TPo4, hPo4, sPo4, dPo4, dummys)
-            rtxtAns1.SelectedText = "  　膨張弁入口：" & dummys & ControlChars.CrLf
+            Call sPTHSD(PH, TPo4, hPo4, sPo4, dPo4, sLine)
+            rtxtAns1.SelectedText = "  　膨張弁入口：" & sLine & ControlChars.CrLf
             '膨張弁出口
-            Call sPTHSD(PL, TPo5, hPo5, sPo5, dPo5, dummys)
+            Call sPTHSD(PL, TPo5, hPo5, sPo5, dPo5, sLine)
             ' Only the expansion-valve outlet row carries the quality Xq.
-            rtxtAns1.SelectedText = "  　膨張弁出口：" & dummys & Xq.ToString("  0.000") & ControlChars.CrLf
+            rtxtAns1.SelectedText = "  　膨張弁出口：" & sLine & Xq.ToString("  0.000") & ControlChars.CrLf
             '低圧側露点
-            Call sPTHSD(PL, TPo6, hPo6, sPo6, dPo6, dummys)
-            rtxtAns1.SelectedText = "  　低圧側露点：" & dummys & ControlChars.CrLf
+            Call sPTHSD(PL, TPo6, hPo6, sPo6, dPo6, sLine)
+            rtxtAns1.SelectedText = "  　低圧側露点：" & sLine & ControlChars.CrLf
 
             rtxtAns1.SelectedText = " " & "--------------------------------------------------------------------------------" & ControlChars.CrLf
             ' Subtracting cTunit converts the stored temperatures to the display unit, the same
@@ -234,7 +231,7 @@ Public Class frmMain
 
     End Sub
     '物性推算タブ
-    Private Sub btnCal1_Click_1(sender As Object, e As EventArgs) Handles btnCal.Click
+    Private Sub btnCal_Click(sender As Object, e As EventArgs) Handles btnCal.Click
         RProp()
     End Sub
 

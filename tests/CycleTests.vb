@@ -1,7 +1,7 @@
 Imports Rcycle
 Imports Xunit
 
-''' <summary>CycPF's inputs and outputs, named as frmMain.btnCyc_Click_1 names them.</summary>
+''' <summary>CycPF's inputs and outputs, named as frmMain.btnCyc_Click names them.</summary>
 Public Class Cyc
     Public PH, PL, TPo1, TPo2, TPo3, TPo4, TPo5, TPo6, TPin As Double
     Public hPo1, hPo2, hPo3, hPo4, hPo5, hPo6, hPin, sPo1, sPo2, sPo3, sPo4, sPo5, sPo6, sPin As Double
