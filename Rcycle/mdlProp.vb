@@ -47,8 +47,8 @@ Module mdlProp
 		Dim J, JK1, JK2 As Double
 		Dim Kappa As Double
 		
-		Dim port(3) As String
-		Dim Type1, i As Integer
+		Dim sPhase(3) As String
+		Dim iPhase, i As Integer
 		Dim Din1, Din2, Pdew, Pbbl, Tdew, Tbbl, Xq, Dmy As Double
 		Dim sLine As String
 		
@@ -65,10 +65,10 @@ Module mdlProp
 		' therefore treated as missing.
 		Dmy = -999
 		
-		port(0) = "[二相]"
-		port(1) = "[液相]"
-		port(2) = "[気相]"
-		port(3) = "[超臨界]"
+		sPhase(0) = "[二相]"
+		sPhase(1) = "[液相]"
+		sPhase(2) = "[気相]"
+		sPhase(3) = "[超臨界]"
 		
 		' The first value is required. CDbl parses it with the current culture.
 		Try
@@ -244,7 +244,7 @@ Module mdlProp
 					frmMain.rtxtAns1.SelectedText = "【" & RNo & "】 T=" & CStr(Din1) & " " & sTunit & "  ρ=" & CStr(Din2) & " kg/m3" & vbNewLine
 					' Below TcM the phase follows from comparing D with the saturated densities at
 					' this T. Equality with Dl or Dv counts as two-phase here, while the PD case
-					' uses >= and <=. Type1 is set now only for two-phase; the other paths set it
+					' uses >= and <=. iPhase is set now only for two-phase; the other paths set it
 					' after the property call.
 					If T < TcM Then
 						subProp.FPbbl_T(T, Pbbl, Dl)
@@ -255,7 +255,7 @@ Module mdlProp
 							i = 2
 						Else
 							i = 0
-							Type1 = 0
+							iPhase = 0
 						End If
 					Else
 						i = 3
@@ -264,10 +264,10 @@ Module mdlProp
 					Select Case i
 						Case 0
 							Call subProp.FVLeq_TD(T, D, Xq, P, H, S, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
-							' port is rebuilt on every call, so appending Xq here does not carry
+							' sPhase is rebuilt on every call, so appending Xq here does not carry
 							' over to the next result.
-							port(0) = "  " & port(0) & "  Xq=" & Xq.ToString("0.000")
-							frmMain.rtxtAns1.SelectedText = port(0) & vbNewLine
+							sPhase(0) = "  " & sPhase(0) & "  Xq=" & Xq.ToString("0.000")
+							frmMain.rtxtAns1.SelectedText = sPhase(0) & vbNewLine
 							
 							' T and ρ are the inputs and already appear in the header, so only P,
 							' H and S are printed.
@@ -284,12 +284,12 @@ Module mdlProp
 							Call subProp.FP_TD(T, D, P)
 							If i = 3 Then
 								If P > PcM Then
-									Type1 = 3
+									iPhase = 3
 								Else
-									Type1 = 2
+									iPhase = 2
 								End If
 							Else
-								Type1 = i
+								iPhase = i
 							End If
 							Call subProp.FH_TD(T, D, H)
 							Call subProp.FS_TD(T, D, S)
@@ -300,7 +300,7 @@ Module mdlProp
 							Call subProp.FVis_TD(T, D, Vis)
 							Pr = Vis * Cp / ThC
 							
-							frmMain.rtxtAns1.SelectedText = "   " & port(Type1) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = "   " & sPhase(iPhase) & vbNewLine
 							sPTDHSunit(P, Dmy, Dmy, H, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
 							sCpCvwunit(Cp, Cv, W, sLine)
@@ -321,25 +321,25 @@ Module mdlProp
 						' pressure liquid, and two-phase between them. Above TcM, P at or above
 						' PcM is supercritical.
 						If P <= Pdew Then
-							Type1 = 2
+							iPhase = 2
 						ElseIf P >= Pbbl Then 
-							Type1 = 1
+							iPhase = 1
 						Else
-							Type1 = 0
+							iPhase = 0
 						End If
 					Else
 						If P >= PcM Then
-							Type1 = 3
+							iPhase = 3
 						Else
-							Type1 = 2
+							iPhase = 2
 						End If
 					End If
 					
-					Select Case Type1
+					Select Case iPhase
 						Case 0
 							Call subProp.FVLeq_PT(P, T, Xq, D, H, S, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
-							port(0) = "  " & port(0) & "  Xq=" & Xq.ToString("0.000")
-							frmMain.rtxtAns1.SelectedText = port(0) & vbNewLine
+							sPhase(0) = "  " & sPhase(0) & "  Xq=" & Xq.ToString("0.000")
+							frmMain.rtxtAns1.SelectedText = sPhase(0) & vbNewLine
 							
 							sPTDHSunit(P, Dmy, D, H, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
@@ -360,7 +360,7 @@ Module mdlProp
 							Call subProp.FVis_TD(T, D, Vis)
 							Pr = Vis * Cp / ThC
 							
-							frmMain.rtxtAns1.SelectedText = "   " & port(Type1) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = "   " & sPhase(iPhase) & vbNewLine
 							
 							' P and T are the inputs, so only ρ, H and S are printed.
 							Call sPTDHSunit(Dmy, Dmy, D, H, S, sLine)
@@ -382,7 +382,7 @@ Module mdlProp
 							i = 2
 						Else
 							i = 0
-							Type1 = 0
+							iPhase = 0
 						End If
 					Else
 						i = 3
@@ -391,8 +391,8 @@ Module mdlProp
 					Select Case i
 						Case 0
 							Call subProp.FVLeq_PD(P, D, Xq, T, H, S, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
-							port(0) = "  " & port(0) & "  Xq=" & Xq.ToString("0.000")
-							frmMain.rtxtAns1.SelectedText = port(0) & vbNewLine
+							sPhase(0) = "  " & sPhase(0) & "  Xq=" & Xq.ToString("0.000")
+							frmMain.rtxtAns1.SelectedText = sPhase(0) & vbNewLine
 							
 							sPTDHSunit(Dmy, T, Dmy, H, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
@@ -407,12 +407,12 @@ Module mdlProp
 							' at or above TcM supercritical.
 							If i = 3 Then
 								If T >= TcM Then
-									Type1 = 3
+									iPhase = 3
 								Else
-									Type1 = 1
+									iPhase = 1
 								End If
 							Else
-								Type1 = i
+								iPhase = i
 							End If
 							Call subProp.FH_TD(T, D, H)
 							Call subProp.FS_TD(T, D, S)
@@ -424,7 +424,7 @@ Module mdlProp
 							Call subProp.FVis_TD(T, D, Vis)
 							Pr = Vis * Cp / ThC
 							
-							frmMain.rtxtAns1.SelectedText = "   " & port(Type1) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = "   " & sPhase(iPhase) & vbNewLine
 							sPTDHSunit(Dmy, T, Dmy, H, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
 							sCpCvwunit(Cp, Cv, W, sLine)
@@ -449,7 +449,7 @@ Module mdlProp
 							i = 2
 						Else
 							i = 0
-							Type1 = 0
+							iPhase = 0
 						End If
 					Else
 						i = 3
@@ -458,8 +458,8 @@ Module mdlProp
 					Select Case i
 						Case 0
 							Call subProp.FVLeq_PH(P, H, Xq, T, D, S, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
-							port(0) = "  " & port(0) & "  Xq=" & Xq.ToString("0.000")
-							frmMain.rtxtAns1.SelectedText = port(0) & vbNewLine
+							sPhase(0) = "  " & sPhase(0) & "  Xq=" & Xq.ToString("0.000")
+							frmMain.rtxtAns1.SelectedText = sPhase(0) & vbNewLine
 							
 							sPTDHSunit(Dmy, T, D, Dmy, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
@@ -473,12 +473,12 @@ Module mdlProp
 							' Same labelling as the PD case.
 							If i = 3 Then
 								If T >= TcM Then
-									Type1 = 3
+									iPhase = 3
 								Else
-									Type1 = 1
+									iPhase = 1
 								End If
 							Else
-								Type1 = i
+								iPhase = i
 							End If
 							Call subProp.FS_TD(T, D, S)
 							Call subProp.FCp_TD(T, D, Cp)
@@ -488,7 +488,7 @@ Module mdlProp
 							Call subProp.FVis_TD(T, D, Vis)
 							Pr = Vis * Cp / ThC
 							
-							frmMain.rtxtAns1.SelectedText = "   " & port(Type1) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = "   " & sPhase(iPhase) & vbNewLine
 							sPTDHSunit(Dmy, T, D, Dmy, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
 							sCpCvwunit(Cp, Cv, W, sLine)
@@ -511,7 +511,7 @@ Module mdlProp
 							i = 2
 						Else
 							i = 0
-							Type1 = 0
+							iPhase = 0
 						End If
 					Else
 						i = 3
@@ -520,8 +520,8 @@ Module mdlProp
 					Select Case i
 						Case 0
 							Call subProp.FVLeq_PS(P, S, Xq, T, D, H, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
-							port(0) = "  " & port(0) & "  Xq=" & Xq.ToString("0.000")
-							frmMain.rtxtAns1.SelectedText = port(0) & vbNewLine
+							sPhase(0) = "  " & sPhase(0) & "  Xq=" & Xq.ToString("0.000")
+							frmMain.rtxtAns1.SelectedText = sPhase(0) & vbNewLine
 							
 							sPTDHSunit(Dmy, T, D, H, Dmy, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
@@ -535,12 +535,12 @@ Module mdlProp
 							If i = 3 Then
 								' Same labelling as the PD case.
 								If T >= TcM Then
-									Type1 = 3
+									iPhase = 3
 								Else
-									Type1 = 1
+									iPhase = 1
 								End If
 							Else
-								Type1 = i
+								iPhase = i
 							End If
 							Call subProp.FH_TD(T, D, H)
 							Call subProp.FCp_TD(T, D, Cp)
@@ -551,7 +551,7 @@ Module mdlProp
 							Call subProp.FVis_TD(T, D, Vis)
 							Pr = Vis * Cp / ThC
 							
-							frmMain.rtxtAns1.SelectedText = "   " & port(Type1) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = "   " & sPhase(iPhase) & vbNewLine
 							sPTDHSunit(Dmy, T, D, H, Dmy, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
 							sCpCvwunit(Cp, Cv, W, sLine)
@@ -575,7 +575,7 @@ Module mdlProp
 							i = 2
 						Else
 							i = 0
-							Type1 = 0
+							iPhase = 0
 						End If
 					Else
 						i = 3
@@ -584,8 +584,8 @@ Module mdlProp
 					Select Case i
 						Case 0
 							Call subProp.FVLeq_TH(T, H, Xq, P, D, S, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
-							port(0) = "  " & port(0) & "  Xq=" & Xq.ToString("0.000")
-							frmMain.rtxtAns1.SelectedText = port(0) & vbNewLine
+							sPhase(0) = "  " & sPhase(0) & "  Xq=" & Xq.ToString("0.000")
+							frmMain.rtxtAns1.SelectedText = sPhase(0) & vbNewLine
 							
 							sPTDHSunit(P, Dmy, D, Dmy, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
@@ -601,12 +601,12 @@ Module mdlProp
 							' it is supercritical, below it gas.
 							If i = 3 Then
 								If P >= PcM Then
-									Type1 = 3
+									iPhase = 3
 								Else
-									Type1 = 2
+									iPhase = 2
 								End If
 							Else
-								Type1 = i
+								iPhase = i
 							End If
 							Call subProp.FS_TD(T, D, S)
 							Call subProp.FCp_TD(T, D, Cp)
@@ -616,7 +616,7 @@ Module mdlProp
 							Call subProp.FVis_TD(T, D, Vis)
 							Pr = Vis * Cp / ThC
 							
-							frmMain.rtxtAns1.SelectedText = "   " & port(Type1) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = "   " & sPhase(iPhase) & vbNewLine
 							sPTDHSunit(P, Dmy, D, Dmy, S, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
 							sCpCvwunit(Cp, Cv, W, sLine)
@@ -638,7 +638,7 @@ Module mdlProp
 							i = 2
 						Else
 							i = 0
-							Type1 = 0
+							iPhase = 0
 						End If
 					Else
 						i = 3
@@ -647,7 +647,7 @@ Module mdlProp
 					Select Case i
 						Case 0
 							Call subProp.FVLeq_TS(T, S, Xq, P, D, H, HLiq, HGas, SLiq, SGas, DLiq, DGas, CpLiq, CpGas)
-							port(0) = "  " & port(0) & "  Xq=" & Xq.ToString("0.000")
+							sPhase(0) = "  " & sPhase(0) & "  Xq=" & Xq.ToString("0.000")
 							' Across the two-phase region at fixed T, pressure is taken as linear
 							' in quality between bubble and dew pressure. This replaces the P
 							' returned by FVLeq_TS. Example: Pbbl=1000 kPa, Pdew=900 kPa and
@@ -655,7 +655,7 @@ Module mdlProp
 							' Pdew are set above, on the only path that reaches i=0.
 							P = Xq * (Pdew - Pbbl) + Pbbl 
 							
-							frmMain.rtxtAns1.SelectedText = port(0) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = sPhase(0) & vbNewLine
 							sPTDHSunit(P, Dmy, D, H, Dmy, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
 							sDHSCpunit(DGas, HGas, SGas, CpGas, sLine)
@@ -669,12 +669,12 @@ Module mdlProp
 							' Same labelling as the TH case.
 							If i = 3 Then
 								If P >= PcM Then
-									Type1 = 3
+									iPhase = 3
 								Else
-									Type1 = 2
+									iPhase = 2
 								End If
 							Else
-								Type1 = i
+								iPhase = i
 							End If
 							Call subProp.FH_TD(T, D, H)
 							Call subProp.FCp_TD(T, D, Cp)
@@ -684,7 +684,7 @@ Module mdlProp
 							Call subProp.FVis_TD(T, D, Vis)
 							Pr = Vis * Cp / ThC
 							
-							frmMain.rtxtAns1.SelectedText = "   " & port(Type1) & vbNewLine
+							frmMain.rtxtAns1.SelectedText = "   " & sPhase(iPhase) & vbNewLine
 							sPTDHSunit(P, Dmy, D, H, Dmy, sLine)
 							frmMain.rtxtAns1.SelectedText = "    " & sLine & vbNewLine
 							sCpCvwunit(Cp, Cv, W, sLine)
